@@ -96,6 +96,9 @@ namespace ActPdv
 				ProjectData.SetProjectError(ex);
 				Exception erx = ex;
 				ProjectData.ClearProjectError();
+				// The program could not be started: say why and end with an error code.
+				Console.Error.WriteLine(erx.Message);
+				Environment.Exit(1);
 			}
 		}
 

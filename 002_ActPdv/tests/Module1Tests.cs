@@ -12,7 +12,7 @@ namespace ActPdv.Tests
 		readonly string strPF = Path.Combine(Path.GetTempPath(), Path.GetRandomFileName());
 		readonly string strPF86 = Path.Combine(Path.GetTempPath(), Path.GetRandomFileName());
 
-		void Actualizar(string arquitectura, string argumentos)
+		int Actualizar(string arquitectura, string argumentos)
 		{
 			var psi = new ProcessStartInfo("mono", "\"" + Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "ActPdv.exe") + "\" " + argumentos);
 			psi.UseShellExecute = false;
@@ -22,7 +22,10 @@ namespace ActPdv.Tests
 			psi.EnvironmentVariables["programfiles(x86)"] = strPF86;
 			psi.EnvironmentVariables["processor_architecture"] = arquitectura;
 			using (var proc = Process.Start(psi))
+			{
 				Assert.True(proc.WaitForExit(30000));
+				return proc.ExitCode;
+			}
 		}
 
 		static string Leer(string dir, string archivo, int renglones)
@@ -66,6 +69,13 @@ namespace ActPdv.Tests
 		{
 			Actualizar("x86", argumentos);
 			Assert.False(Directory.Exists(strPF));
+		}
+
+		[Fact]
+		public void WithoutAProgramFileTheFailedStartEndsWithAnErrorCode()
+		{
+			Assert.Equal(1, Actualizar("x86", "LIC123 SRV01"));
+			Assert.Equal("/passive\n", Leer(strPF, "Instalar.log", 1));
 		}
 
 		public void Dispose()
