@@ -38,13 +38,12 @@ namespace ActPdv
 			catch (Exception ex)
 			{
 				ProjectData.SetProjectError(ex);
-				Exception erA = ex;
 				ProjectData.ClearProjectError();
 			}
 
 			strPF = Environment.GetEnvironmentVariable("processor_architecture");
 			// On a 64-bit OS the sales program sits under the 32-bit Program Files folder.
-			if (("AMD64" == strPF))
+			if ("AMD64" == strPF)
 			{
 				strPF = Environment.GetEnvironmentVariable("programfiles(x86)");
 			}
@@ -72,7 +71,6 @@ namespace ActPdv
 			catch (Exception ex)
 			{
 				ProjectData.SetProjectError(ex);
-				Exception erA = ex;
 				ProjectData.ClearProjectError();
 			}
 			Llamar_Proyecto();
@@ -94,10 +92,9 @@ namespace ActPdv
 			catch (Exception ex)
 			{
 				ProjectData.SetProjectError(ex);
-				Exception erx = ex;
 				ProjectData.ClearProjectError();
 				// The program could not be started: say why and end with an error code.
-				Console.Error.WriteLine(erx.Message);
+				Console.Error.WriteLine(ex.Message);
 				Environment.Exit(1);
 			}
 		}
@@ -112,12 +109,11 @@ namespace ActPdv
 				return;
 			}
 
-			int nI = 1;
-			int nF = checked(Environment.GetCommandLineArgs().Count() - 1);
-			int ni_Arg = nI;
+			int nF = Environment.GetCommandLineArgs().Count() - 1;
+			int ni_Arg = 1;
 			while (ni_Arg <= nF)
 			{
-                switch (ni_Arg)
+				switch (ni_Arg)
 				{
 					case 1:
 						strClaveLicencia = Environment.GetCommandLineArgs()[ni_Arg];
@@ -135,7 +131,7 @@ namespace ActPdv
 						ProjectData.EndApp();
 						return;
 				}
-				checked { ++ni_Arg; }
+				ni_Arg++;
 			}
 		}
 	}
