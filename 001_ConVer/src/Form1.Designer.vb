@@ -33,8 +33,8 @@ Partial Class Form1
         Me.GroupBox2 = New System.Windows.Forms.GroupBox()
         Me.lblNomFis = New System.Windows.Forms.Label()
         Me.lblNomCom = New System.Windows.Forms.Label()
-        Me.Label1 = New System.Windows.Forms.Label()
         Me.lblLicPc = New System.Windows.Forms.Label()
+        Me.lblLicSie = New System.Windows.Forms.Label()
         Me.txtLicPc = New System.Windows.Forms.TextBox()
         Me.txtLicSie = New System.Windows.Forms.TextBox()
         Me.GroupBox1 = New System.Windows.Forms.GroupBox()
@@ -112,8 +112,8 @@ Partial Class Form1
         '
         Me.GroupBox2.Controls.Add(Me.lblNomFis)
         Me.GroupBox2.Controls.Add(Me.lblNomCom)
-        Me.GroupBox2.Controls.Add(Me.Label1)
         Me.GroupBox2.Controls.Add(Me.lblLicPc)
+        Me.GroupBox2.Controls.Add(Me.lblLicSie)
         Me.GroupBox2.Controls.Add(Me.txtLicPc)
         Me.GroupBox2.Controls.Add(Me.txtLicSie)
         Me.GroupBox2.Location = New System.Drawing.Point(12, 34)
@@ -140,25 +140,25 @@ Partial Class Form1
         Me.lblNomCom.TabIndex = 9
         Me.lblNomCom.TextAlign = System.Drawing.ContentAlignment.MiddleLeft
         '
-        'Label1
-        '
-        Me.Label1.BorderStyle = System.Windows.Forms.BorderStyle.Fixed3D
-        Me.Label1.Location = New System.Drawing.Point(59, 11)
-        Me.Label1.Name = "Label1"
-        Me.Label1.Size = New System.Drawing.Size(51, 20)
-        Me.Label1.TabIndex = 8
-        Me.Label1.Text = "LicPc"
-        Me.Label1.TextAlign = System.Drawing.ContentAlignment.TopCenter
-        '
         'lblLicPc
         '
         Me.lblLicPc.BorderStyle = System.Windows.Forms.BorderStyle.Fixed3D
-        Me.lblLicPc.Location = New System.Drawing.Point(8, 11)
+        Me.lblLicPc.Location = New System.Drawing.Point(59, 11)
         Me.lblLicPc.Name = "lblLicPc"
         Me.lblLicPc.Size = New System.Drawing.Size(51, 20)
-        Me.lblLicPc.TabIndex = 7
-        Me.lblLicPc.Text = "LicSie"
+        Me.lblLicPc.TabIndex = 8
+        Me.lblLicPc.Text = "LicPc"
         Me.lblLicPc.TextAlign = System.Drawing.ContentAlignment.TopCenter
+        '
+        'lblLicSie
+        '
+        Me.lblLicSie.BorderStyle = System.Windows.Forms.BorderStyle.Fixed3D
+        Me.lblLicSie.Location = New System.Drawing.Point(8, 11)
+        Me.lblLicSie.Name = "lblLicSie"
+        Me.lblLicSie.Size = New System.Drawing.Size(51, 20)
+        Me.lblLicSie.TabIndex = 7
+        Me.lblLicSie.Text = "LicSie"
+        Me.lblLicSie.TextAlign = System.Drawing.ContentAlignment.TopCenter
         '
         'txtLicPc
         '
@@ -359,8 +359,8 @@ Partial Class Form1
     Friend WithEvents GroupBox2 As System.Windows.Forms.GroupBox
     Friend WithEvents lblNomFis As System.Windows.Forms.Label
     Friend WithEvents lblNomCom As System.Windows.Forms.Label
-    Friend WithEvents Label1 As System.Windows.Forms.Label
     Friend WithEvents lblLicPc As System.Windows.Forms.Label
+    Friend WithEvents lblLicSie As System.Windows.Forms.Label
     Friend WithEvents txtLicPc As System.Windows.Forms.TextBox
     Friend WithEvents txtLicSie As System.Windows.Forms.TextBox
     Friend WithEvents GroupBox1 As System.Windows.Forms.GroupBox
